@@ -109,6 +109,8 @@ Public Class ListTests
         Dim item = list.GetItemRectangle(0)
         Dim drop = list.PointToScreen(New Point(item.X + 2, item.Y + 2))
         Dim args As New DragEventArgs(New DataObject(DataFormats.Text, list.Text), 0, drop.X, drop.Y, DragDropEffects.All, DragDropEffects.None)
+        ' Under Mono the selection follows the mouse while the button is held.
+        list.SelectedIndex = 0
 
         Raise(list, "OnDragOver", args)
         Raise(list, "OnDragDrop", args)
