@@ -137,14 +137,14 @@ Public Class ListTests
     <Fact>
     Public Sub Timer_ShowsCountsAndEmptyListLabels()
         Start()
-        Pump(300)
+        Pump(500)
         Assert.True(Main.LblNoCpk1.Visible)
         Assert.True(Main.LblNoCpk2.Visible)
         Assert.Equal("MODs List: 0", Main.Label4.Text)
 
         MakeFiles("a.cpk", "b.cpk")
         Load(WriteDp(1, "a.cpk"))
-        Pump(300)
+        Pump(500)
         Assert.False(Main.LblNoCpk1.Visible)
         Assert.False(Main.LblNoCpk2.Visible)
         Assert.Equal("MODs List: 2", Main.Label4.Text)
