@@ -90,7 +90,7 @@ long WritePrivateProfileStringA(const char *section, const char *key, const char
 {
     static char lines[MAX_LINES + 2][LINE_SIZE];
     char path[4096], *old;
-    int n, i, in_section = 0, section_end = -1;
+    int n, i, in_section = 0, section_end = -1, key_line = -1;
     FILE *f;
 
     unix_path(file, path, sizeof path);
@@ -101,13 +101,13 @@ long WritePrivateProfileStringA(const char *section, const char *key, const char
             in_section = is_section(lines[i], section);
             if (in_section) section_end = i + 1;
         } else if (in_section) {
-            if (is_key(lines[i], key, &old)) { section_end = -2; break; }
+            if (is_key(lines[i], key, &old)) { key_line = i; break; }
             section_end = i + 1;
         }
     }
-    if (section_end == -2) {
+    if (key_line >= 0) {
         /* The key is there: replace its line. */
-        snprintf(lines[i], LINE_SIZE, "%s=%s", key, value);
+        snprintf(lines[key_line], LINE_SIZE, "%s=%s", key, value);
     } else if (section_end >= 0) {
         /* The section is there: add the key after its last line. */
         memmove(lines[section_end + 1], lines[section_end], (size_t)(n - section_end) * LINE_SIZE);

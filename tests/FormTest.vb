@@ -26,12 +26,11 @@ Public MustInherit Class FormTest
         File.WriteAllText(DlcList, TestList)
     End Sub
 
-    Protected Function Start() As AppForm
+    Protected Sub Start()
         Main = eFootball_2021_Mod_Manager.My.MyProject.Forms.Form1
         Main.Show()
         Application.DoEvents()
-        Return Main
-    End Function
+    End Sub
 
     ''' <summary>Empty files of these names in the test's folder.</summary>
     Protected Sub MakeFiles(ParamArray names As String())
