@@ -14,9 +14,11 @@ Public Class Form1
         If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
             e.Graphics.FillRectangle(Brushes.Aqua, e.Bounds)
         End If
-        Using br As SolidBrush = New SolidBrush(Color.Blue)
-            e.Graphics.DrawString(CheckedListBox1.GetItemText(CheckedListBox1.Items(e.Index)), e.Font, br, e.Bounds)
-        End Using
+        If e.Index >= 0 Then
+            Using br As SolidBrush = New SolidBrush(Color.Blue)
+                e.Graphics.DrawString(CheckedListBox1.GetItemText(CheckedListBox1.Items(e.Index)), e.Font, br, e.Bounds)
+            End Using
+        End If
         e.DrawFocusRectangle()
     End Sub
     Private Sub ListBox1_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ListBox1.DrawItem
@@ -24,9 +26,11 @@ Public Class Form1
         If (e.State And DrawItemState.Selected) = DrawItemState.Selected Then
             e.Graphics.FillRectangle(Brushes.Aqua, e.Bounds)
         End If
-        Using br As SolidBrush = New SolidBrush(e.ForeColor)
-            e.Graphics.DrawString(ListBox1.GetItemText(ListBox1.Items(e.Index)), e.Font, br, e.Bounds)
-        End Using
+        If e.Index >= 0 Then
+            Using br As SolidBrush = New SolidBrush(e.ForeColor)
+                e.Graphics.DrawString(ListBox1.GetItemText(ListBox1.Items(e.Index)), e.Font, br, e.Bounds)
+            End Using
+        End If
         e.DrawFocusRectangle()
     End Sub
     Private Sub ListBox1_DragDrop(sender As Object, e As DragEventArgs) Handles ListBox1.DragDrop
@@ -128,6 +132,7 @@ Public Class Form1
         On Error Resume Next
         Dim i As Integer
         Dim AR() As String = IO.File.ReadAllLines(MyPath & "\data\DLC21.db")
+        ReDim ArrDLC(AR.Length - 1, 15)
         Dim j As Integer = 0
         For i = 0 To AR.Length - 1
             If Not (Mid(AR(i), 1, 1) = ";" Or Mid(AR(i), 1, 1) = "#" Or AR(i) = "") Then
@@ -137,7 +142,7 @@ Public Class Form1
                 CmbDLC.Items.Add(Mid(dlc, 1, dlc.IndexOf(";")))
                 StrToBytes(j, Mid(dlc, dlc.IndexOf(";") + 2))
                 ' j counts only the data lines, which keeps each ArrDLC row index equal to its
-                ' CmbDLC item index. ArrDLC holds at most 16 rows of 16 bytes.
+                ' CmbDLC item index. ArrDLC has a row of 16 bytes for each line of the file.
                 j = j + 1
             End If
         Next
@@ -162,7 +167,7 @@ Public Class Form1
 
         If loadstatus Then 'check if is loading status
             If e.NewValue = CheckState.Checked Then
-                If cpkName.Length < 32 Then
+                If cpkName.Length <= 32 Then
                     ListBox1.Items.Add(cpkName)
                 Else
                     If MessageBox.Show("Please rename it! Max. 32 Char" & vbNewLine & vbNewLine & "Are you sure want add this cpk?", "Cpk File Name is too long", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = DialogResult.Yes Then
@@ -236,10 +241,9 @@ Public Class Form1
             Dim p As Integer = &H10
             Dim dlc As String = String.Empty
             ListBox1.Items.Clear()
-            ' Each record is 0x30 bytes and its name field starts 0x10 bytes in. CInt rounds the
-            ' quotient, so a 96-byte file gives 2 records. With On Error Resume Next, reads past
-            ' the end are skipped silently.
-            For m = 1 To CInt(DpData.Length / &H30) Step 1
+            ' Each record is 0x30 bytes and its name field starts 0x10 bytes in, so a 96-byte file
+            ' gives 2 records; bytes left over after the last whole record are not read.
+            For m = 1 To DpData.Length \ &H30 Step 1
                 For k = p To p + 31 Step 1
                     ' Zero padding bytes are dropped, so the name ends up trimmed to its real
                     ' length.

@@ -86,7 +86,7 @@ int GetPrivateProfileString(const char *section, const char *key, const char *de
     return (int)strlen(buffer);
 }
 
-long WritePrivateProfileStringA(const char *section, const char *key, const char *value, const char *file)
+int WritePrivateProfileStringA(const char *section, const char *key, const char *value, const char *file)
 {
     static char lines[MAX_LINES + 2][LINE_SIZE];
     char path[4096], *old;

@@ -4,18 +4,20 @@ Public Class ApplyTests
 
     <Fact>
     Public Sub ChosenDlcVersion_BecomesTheRecordHeader()
+        ' The list holds more than 16 versions, and a later one is chosen.
+        File.WriteAllText(DlcList, String.Concat(Enumerable.Range(1, 20).Select(Function(n) n & ";DLC " & n & String.Concat(Enumerable.Repeat(";" & Hex(n), 16)) & vbCrLf)))
         MakeFiles("a.cpk")
         Dim dp = WriteDp(1, "a.cpk")
         Start()
         Load(dp)
 
-        Main.CmbDLC.SelectedIndex = 2
+        Main.CmbDLC.SelectedIndex = 19
         Answer(DialogResult.OK)
         Main.BtnApply.PerformClick()
 
         Dim header = File.ReadAllBytes(dp).Take(16).ToArray()
-        header(4) = 3
-        Assert.Equal(Enumerable.Repeat(CByte(3), 16), header)
+        header(4) = 20
+        Assert.Equal(Enumerable.Repeat(CByte(20), 16), header)
     End Sub
 
     <Fact>

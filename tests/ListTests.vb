@@ -54,7 +54,7 @@ Public Class ListTests
 
     <Fact>
     Public Sub TickingALongName_AsksFirst()
-        Dim longName = New String("x"c, 28) & ".cpk"
+        Dim longName = New String("x"c, 29) & ".cpk"
         MakeFiles(longName)
         Start()
         Load("")
