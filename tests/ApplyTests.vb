@@ -1,4 +1,4 @@
-''' <summary>Jobs 8 and 9: the DLC version's header and the rewritten DpFileList.bin.</summary>
+''' <summary>The DLC version's header and the rewritten DpFileList.bin.</summary>
 Public Class ApplyTests
     Inherits FormTest
 

@@ -1,4 +1,4 @@
-''' <summary>Jobs 2-7, 10, 13 and 14: listing, ticking, ordering and the labels.</summary>
+''' <summary>Listing, ticking, ordering and the labels.</summary>
 Public Class ListTests
     Inherits FormTest
 

@@ -1,4 +1,4 @@
-''' <summary>Jobs 1, 12 and 15: the start, the remembered paths, and the centred message boxes.</summary>
+''' <summary>The start, the remembered paths, and the centred message boxes.</summary>
 Public Class StartTests
     Inherits FormTest
 

@@ -2,7 +2,7 @@ Imports System.Net
 Imports System.Net.Sockets
 Imports System.Threading
 
-''' <summary>Job 11: Update DLC List, against the update server's stand-in on 127.0.0.1.</summary>
+''' <summary>Update DLC List, against the update server's stand-in on 127.0.0.1.</summary>
 Public Class UpdateTests
     Inherits FormTest
 
