@@ -379,12 +379,12 @@ Public Class Form1
             Dim sr As StreamReader
             Try
                 sr = New StreamReader(wGetUpdate.OpenRead(UrlUpdate))
-                Dim stpnupdate As String = sr.ReadToEnd
+                Dim fNew As String = sr.ReadToEnd
                 Dim fOld As String = File.ReadAllText(MyPath & "\data\DLC21.db")
-                If fOld <> stpnupdate Then
+                If fOld <> fNew Then
                     ' MuatDLC reads the list only at load, so the new file takes effect after a
                     ' restart.
-                    Call File.WriteAllText(MyPath & "\data\DLC21.db", stpnupdate)
+                    Call File.WriteAllText(MyPath & "\data\DLC21.db", fNew)
                     MsgBoxShow("Update DLC list success, please restart this program", "Success", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
                 Else
                     MsgBoxShow("No update available," & vbCrLf & "you're using lastest DLC.", "Update", MessageBoxButtons.OK, MessageBoxIcon.Error)
