@@ -34,9 +34,10 @@ Public Class Form1
         e.DrawFocusRectangle()
     End Sub
     Private Sub ListBox1_DragDrop(sender As Object, e As DragEventArgs) Handles ListBox1.DragDrop
-        Dim dragged As Integer = ListBox1.Items.IndexOf(e.Data.GetData(DataFormats.Text))
+        Dim draggedName As Object = e.Data.GetData(DataFormats.Text)
+        Dim dragged As Integer = ListBox1.Items.IndexOf(draggedName)
         Dim target As Integer = ListBox1.IndexFromPoint(ListBox1.PointToClient(New Point(e.X, e.Y)))
-        ListBox1.Items.Insert(target, e.Data.GetData(DataFormats.Text))
+        ListBox1.Items.Insert(target, draggedName)
         ' The dragged item moves one place down when the name is inserted above it. Removing it
         ' after the insert turns the drag into a move. The dragged item is found by its name, as the
         ' selection may follow the mouse during the drag.
